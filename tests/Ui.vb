@@ -18,14 +18,15 @@ Friend Module Ui
         timer.Start()
     End Sub
 
-    ' Starts the program through its Main, hands its window to the steps, then closes what is open.
+    ' Starts the program through its Main, hands its window to the steps, then ends it. A dialog
+    ' that stays open 20 s is closed and fails the test, so a broken step does not hang the run.
     Sub RunMain(steps As Action(Of frmSplitMailW))
         failure = Nothing
         Later(Sub()
                   Dim watchdog As New Timer With {.Interval = 20000}
                   AddHandler watchdog.Tick, Sub()
-                                                failure = New TimeoutException("a dialog stayed open")
-                                                Application.Exit()
+                                                If failure Is Nothing Then failure = New TimeoutException("a dialog stayed open")
+                                                TopDialog().Close()
                                             End Sub
                   watchdog.Start()
                   Try

@@ -24,22 +24,15 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Sub InputFileBrowseFillsTheInputFile()
-        Dim file = NewFile("in.mbx")
+    Sub FileBrowseButtonsFillTheirBoxes()
+        Dim inputFile = NewFile("in.mbx")
+        Dim appendFile = NewFile("append.txt")
         RunMain(Sub(form)
-                    Later(Sub() ChooseFile(file))
+                    Later(Sub() ChooseFile(inputFile))
                     form.btnBrowseInputFile.PerformClick()
-                    Assert.Equal(file, form.txtInputFile.Text)
-                End Sub)
-    End Sub
-
-    <Fact>
-    Sub AppendFileBrowseFillsTheAppendFile()
-        Dim file = NewFile("append.txt")
-        RunMain(Sub(form)
-                    Later(Sub() ChooseFile(file))
+                    Later(Sub() ChooseFile(appendFile))
                     form.btnBrowseAppendFile.PerformClick()
-                    Assert.Equal(file, form.txtAppendFile.Text)
+                    Assert.Equal({inputFile, appendFile}, {form.txtInputFile.Text, form.txtAppendFile.Text})
                 End Sub)
     End Sub
 

@@ -66,15 +66,17 @@ Public Class frmSplitMailW
         Dim strAppendFile As String
         Dim strStore As String
 
-        ' /k keeps the console open after splitmail exits, so its output stays visible.
-        strExec = "cmd /k " & Application.StartupPath & "\splitmail.exe "
+        ' /k keeps the console open after splitmail exits, so its output stays visible. cmd /k drops
+        ' the outer pair of quotes, which Shell's call below closes. Each KEY=value goes in ^" quotes,
+        ' which cmd passes on without ending the caret escapes, so a path with spaces stays one argument.
+        strExec = "cmd /k """"" & Application.StartupPath & "\splitmail.exe"" "
 
         strInputFile = Trim(txtInputFile.Text)
 
         ' Each check stops at the first bad field and selects it, so nothing is launched with
         ' partial arguments.
         If System.IO.File.Exists(strInputFile) Then
-            strExec = strExec & "INPUTFILE=" & EscapeForCmd(strInputFile) & " "
+            strExec = strExec & "^""INPUTFILE=" & EscapeForCmd(strInputFile) & "^"" "
         Else
             MsgBox("Invalid input file " & strInputFile, MsgBoxStyle.OKOnly, "Error")
             With txtInputFile
@@ -87,7 +89,8 @@ Public Class frmSplitMailW
         strOutputFolder = Trim(txtOutputFolder.Text)
 
         If System.IO.Directory.Exists(strOutputFolder) Then
-            strExec = strExec & "MAILDIR=" & EscapeForCmd(strOutputFolder) & " "
+            ' A trailing backslash, as in D:\, is doubled so that it doesn't escape the closing quote.
+            strExec = strExec & "^""MAILDIR=" & EscapeForCmd(strOutputFolder) & If(strOutputFolder.EndsWith("\"), "\", "") & "^"" "
         Else
             MsgBox("Invalid output folder " & strOutputFolder, MsgBoxStyle.OKOnly, "Error")
             With txtOutputFolder
@@ -102,7 +105,7 @@ Public Class frmSplitMailW
         ' A blank append file is allowed and leaves out APPENDFILE.
         If strAppendFile > "" Then
             If System.IO.File.Exists(strAppendFile) Then
-                strExec = strExec & "APPENDFILE=" & EscapeForCmd(strAppendFile) & " "
+                strExec = strExec & "^""APPENDFILE=" & EscapeForCmd(strAppendFile) & "^"" "
             Else
                 MsgBox("Invalid append file " & strAppendFile, MsgBoxStyle.OKOnly, "Error")
                 With txtAppendFile
@@ -147,7 +150,7 @@ Public Class frmSplitMailW
         End If
 
         ' Shell starts the console and returns at once without waiting for the split to finish.
-        lngShell = Shell(strExec, AppWinStyle.NormalFocus)
+        lngShell = Shell(strExec & """", AppWinStyle.NormalFocus)
 
     End Sub 'btnSplit_Click'
 

@@ -3,7 +3,8 @@
 Public Class FormTests
     Implements IDisposable
 
-    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    ' The space in its name checks that Split hands on each path whole.
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & " x")).FullName
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(folder, True)
@@ -51,7 +52,7 @@ Public Class FormTests
 
     <Fact>
     Sub SplitStartsSplitmailWithTheFields()
-        Dim inputFile = NewFile("in&^.mbx")
+        Dim inputFile = NewFile("in &^.mbx")
         Dim appendFile = NewFile("append.txt")
         Dim log = Path.Combine(folder, "splitmail.log")
         RunMain(Sub(form)

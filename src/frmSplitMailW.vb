@@ -60,7 +60,6 @@ Public Class frmSplitMailW
 
     Private Sub btnSplit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSplit.Click
         Dim strExec As String
-        Dim lngShell As Integer
         Dim strInputFile As String
         Dim strOutputFolder As String
         Dim strAppendFile As String
@@ -150,7 +149,7 @@ Public Class frmSplitMailW
         End If
 
         ' Shell starts the console and returns at once without waiting for the split to finish.
-        lngShell = Shell(strExec & """", AppWinStyle.NormalFocus)
+        Shell(strExec & """", AppWinStyle.NormalFocus)
 
     End Sub 'btnSplit_Click'
 
